@@ -122,7 +122,7 @@ Partial Public Class PRILALIO
             Login.Enabled = False
             client = New System.Net.WebClient()
             Dim data As Byte() = System.Text.Encoding.ASCII.GetBytes("q=InTheory")
-            response = client.UploadData("https://reports.evdeza.com/ZDBDatabaseActionMI.ma?ZDBACTION=CREATEDBFROMSCRATCH&SUBREQUEST=XMLHTTP&OPTION=scratch&ZDBFILENAME=&DBNAME=" + Login.TextBox1.Text + "&ticket=" + ticket, "POST", data)
+            response = client.UploadData(reportsUrl + "/ZDBDatabaseActionMI.ma?ZDBACTION=CREATEDBFROMSCRATCH&SUBREQUEST=XMLHTTP&OPTION=scratch&ZDBFILENAME=&DBNAME=" + Login.TextBox1.Text + "&ticket=" + ticket, "POST", data)
             ' Set only after the create call returns, so the catch can tell a failed create from a
             ' failed table upload.
             dbcreated = True
@@ -163,7 +163,7 @@ Partial Public Class PRILALIO
                 ' with the row count.
                 nvcollect.Add("EVDEZA_IMPORT_DATA", sb.ToString)
                 Dim client1 As New WebClient()
-                Dim csvUrl As String = "https://reports.evdeza.com/api/" & Login.TextBox2.Text & "/" & Login.TextBox1.Text & "/" & frm(frmno).formname & "?EVDEZA_ACTION=import&EVDEZA_API_KEY=YOUR_API_KEY&EVDEZA_API_VERSION=1.0&ticket=" & ticket & "&EVDEZA_OUTPUT_FORMAT=XML"
+                Dim csvUrl As String = reportsUrl & "/api/" & Login.TextBox2.Text & "/" & Login.TextBox1.Text & "/" & frm(frmno).formname & "?EVDEZA_ACTION=import&EVDEZA_API_KEY=YOUR_API_KEY&EVDEZA_API_VERSION=1.0&ticket=" & ticket & "&EVDEZA_OUTPUT_FORMAT=XML"
                 Dim response1 = client1.UploadValues(csvUrl, nvcollect)
                 ' Stays at 80 after each table and only jumps to 99 when all uploads are done.
                 Login.ProgressBar1.Value = 80
@@ -203,7 +203,7 @@ Partial Public Class PRILALIO
         End Try
 
     End Sub
-    Private Sub Formdg_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub Formdg_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Formdg.CellDoubleClick
         Formdg.Rows(e.RowIndex).Selected = True
     End Sub
 
@@ -220,12 +220,12 @@ Partial Public Class PRILALIO
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         tblname = ""
         forImport("Access", "Icon")
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         uploadRec = False
         ' The token is read from the current Login instance, so it has to be deleted before
         ' Login.Dispose.
@@ -234,7 +234,7 @@ Partial Public Class PRILALIO
         forexporttocreator()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         uploadRec = False
         Login.Dispose()
         fordb()
@@ -246,7 +246,7 @@ Partial Public Class PRILALIO
             System.Diagnostics.Process.Start("https://www.evdeza.com/creator/help/migration/ms-access-and-excel-migration-tool.html#Migrate_MS_Access/Excel_Applications_to_Creator")
         End If
     End Sub
-    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         If service = "Skydesk" Then
             System.Diagnostics.Process.Start("https://www.skydesk.jp/en/apps/creator/help/migration/ms-access-and-excel-migration-tool.html")
         Else
@@ -256,18 +256,18 @@ Partial Public Class PRILALIO
     Private Sub AboutTopicsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutTopicsToolStripMenuItem1.Click
         AboutBox1.Show()
     End Sub
-    Private Sub ImportXLSDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportXLSDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportXLSDatabaseToolStripMenuItem.Click
         tblname = ""
         forImport("Excel", "Menu")
     End Sub
 
-    Private Sub InANewApplicationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InANewApplicationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InANewApplicationToolStripMenuItem.Click
         uploadRec = False
         deleteAuthtoken()
         Login.Dispose()
         forexporttocreator()
     End Sub
-    Private Sub InAnExistingApplicationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InAnExistingApplicationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InAnExistingApplicationToolStripMenuItem.Click
         uploadRec = True
         Login.choice = True
         ' A stored token means the user is already signed in, so the data import form opens
@@ -294,7 +294,7 @@ Partial Public Class PRILALIO
         End If
     End Sub
 
-    Private Sub Formdg_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub Formdg_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Formdg.CellContentClick
         tblname = Formdg.CurrentCell.Value
     End Sub
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
@@ -315,7 +315,7 @@ Partial Public Class PRILALIO
             util.writeToErrorLog(ex.ToString, ex.Message)
         End Try
     End Sub
-    Private Sub ImportFileMakerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportFileMakerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportFileMakerToolStripMenuItem.Click
         tblname = ""
         If DataSource.Visible = True Then
             DataSource.BringToFront()
@@ -324,7 +324,7 @@ Partial Public Class PRILALIO
         End If
     End Sub
 
-    Private Sub filemakerhelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filemakerhelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filemakerhelp.Click
         If service = "Skydesk" Then
             System.Diagnostics.Process.Start("https://www.skydesk.jp/en/apps/creator/help/migration/filemaker-migration-tool.html")
         Else
@@ -338,6 +338,555 @@ Partial Public Class PRILALIO
 
     Private Sub HelpToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem1.Click
 
+    End Sub
+
+    Private Sub ImportMDBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportMDBToolStripMenuItem.Click
+        tblname = ""
+        forImport("Access", "Menu")
+    End Sub
+
+    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reads a setting of App.config's appSettings. An empty or missing value keeps the built-in
+    ''' address.
+    ''' </summary>
+    Private Function setting(ByVal key As String, ByVal builtIn As String) As String
+        Dim value As String = System.Configuration.ConfigurationManager.AppSettings(key)
+        Return If(String.IsNullOrEmpty(value), builtIn, value)
+    End Function
+
+    ''' <summary>
+    ''' Asks for an Access database, or an Excel workbook or CSV file, and imports its tables. The
+    ''' earlier import is dropped only once the new file has been read.
+    ''' </summary>
+    Public Sub forImport(ByVal kind As String, ByVal from As String)
+        Dim dialog As New OpenFileDialog
+        If kind = "Access" Then
+            dialog.Filter = "MS Access Database (*.mdb;*.accdb)|*.mdb;*.accdb"
+        Else
+            dialog.Filter = "Excel Workbook (*.xls;*.xlsx)|*.xls;*.xlsx|CSV File (*.csv)|*.csv"
+        End If
+        If dialog.ShowDialog() <> DialogResult.OK Then
+            Return
+        End If
+        Try
+            Dim tables As New List(Of DataTable)
+            Dim file As String = dialog.FileName
+            If kind = "Access" Then
+                ' ACE opens both formats; Jet only the older .mdb.
+                Dim provider As String = If(file.ToLower().EndsWith(".accdb"), "Microsoft.ACE.OLEDB.12.0", "Microsoft.Jet.OLEDB.4.0")
+                con = New OleDbConnection("Provider=" & provider & ";Data Source=" & file)
+                con.Open()
+                Dim names As DataTable = con.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+                For Each row As DataRow In names.Rows
+                    Dim dt As New DataTable(row("TABLE_NAME").ToString())
+                    da = New OleDbDataAdapter("SELECT * FROM [" & dt.TableName & "]", con)
+                    da.Fill(dt)
+                    tables.Add(dt)
+                Next
+            ElseIf file.ToLower().EndsWith(".csv") Then
+                readCsv(file, tables)
+            Else
+                readExcel(file, tables)
+            End If
+            If tables.Count = 0 Then
+                Throw New Exception("No table was found in " & file)
+            End If
+            csvFileType = file.ToLower().EndsWith(".csv")
+            applicationname = file
+            loadTables(tables, kind)
+            If kind = "Access" Then
+                getprimary()
+                getrelations()
+                con.Close()
+            End If
+            showForms()
+        Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
+            MessageBox.Show(ex.Message, "Error Importing", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            util.writeToErrorLog("PRILALIO-forImport-" & from & ":", ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' One table named after the file: the first line holds the column names.
+    ''' </summary>
+    Private Sub readCsv(ByVal file As String, ByVal tables As List(Of DataTable))
+        Using parser As New TextFieldParser(file)
+            parser.TextFieldType = FieldType.Delimited
+            parser.SetDelimiters(",")
+            parser.HasFieldsEnclosedInQuotes = True
+            If parser.EndOfData Then
+                Return
+            End If
+            Dim dt As New DataTable(IO.Path.GetFileNameWithoutExtension(file))
+            For Each name As String In parser.ReadFields()
+                dt.Columns.Add(name)
+            Next
+            Do Until parser.EndOfData
+                dt.Rows.Add(parser.ReadFields())
+            Loop
+            tables.Add(dt)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' One table per worksheet through Excel, late bound: the used range's first row holds the
+    ''' column names. The values keep the types Excel gives them.
+    ''' </summary>
+    Private Sub readExcel(ByVal file As String, ByVal tables As List(Of DataTable))
+        Dim excel As Object = CreateObject("Excel.Application")
+        Dim book As Object = excel.Workbooks.Open(file)
+        Try
+            For Each sheet As Object In book.Worksheets
+                Dim cells As Object = sheet.UsedRange.Value
+                ' An empty sheet has no values and a single cell is no array: neither is a table.
+                If TypeOf cells Is Object(,) Then
+                    Dim dt As New DataTable(sheet.Name)
+                    Dim top As Integer = LBound(cells, 1)
+                    Dim left As Integer = LBound(cells, 2)
+                    For c As Integer = left To UBound(cells, 2)
+                        dt.Columns.Add(CStr(cells(top, c)), GetType(Object))
+                    Next
+                    For r As Integer = top + 1 To UBound(cells, 1)
+                        Dim row As DataRow = dt.NewRow()
+                        For c As Integer = left To UBound(cells, 2)
+                            If cells(r, c) IsNot Nothing Then row(c - left) = cells(r, c)
+                        Next
+                        dt.Rows.Add(row)
+                    Next
+                    tables.Add(dt)
+                End If
+            Next
+        Finally
+            book.Close(False)
+            excel.Quit()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Drops the earlier import and makes one form per source table, for every kind of source.
+    ''' Each table moves into ds under the form's name, its columns in field order.
+    ''' </summary>
+    Private Sub loadTables(ByVal tables As List(Of DataTable), ByVal kind As String)
+        ' The grids go first: clearing one ends an edit, which is stored in its form.
+        Formdg.Rows.Clear()
+        Fielddg.Rows.Clear()
+        ds.Tables.Clear()
+        ReDim frm(50)
+        ReDim rel(50)
+        frmcount = 0
+        cycChildForm = New ArrayList
+        toolType = kind
+        For Each dt As DataTable In tables
+            Dim f As New Form(dt.TableName, dt.Columns.Count)
+            f.formname = toName(f.formdisp)
+            For i As Integer = 0 To dt.Columns.Count - 1
+                f.flddt(i) = New Form.field
+                f.flddt(i).disname = dt.Columns(i).ColumnName
+                f.flddt(i).fldname = toName(dt.Columns(i).ColumnName)
+                f.flddt(i).datatype = columnType(dt.Columns(i))
+            Next
+            dt.TableName = f.formname
+            ds.Tables.Add(dt)
+            frm(frmcount) = f
+            frmcount += 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A name of letters, digits and underscores: every other character becomes an underscore.
+    ''' </summary>
+    Private Function toName(ByVal source As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(source.Trim(), "[^A-Za-z0-9_]", "_")
+    End Function
+
+    ''' <summary>
+    ''' The data type combo's item for a column. A column of a worksheet has no type of its own, so
+    ''' the type that all its values share is used, and text where they differ.
+    ''' </summary>
+    Private Function columnType(ByVal col As DataColumn) As String
+        Dim t As Type = col.DataType
+        If t Is GetType(Object) Then
+            t = Nothing
+            For Each row As DataRow In col.Table.Rows
+                If Not IsDBNull(row(col)) Then
+                    If t Is Nothing Then
+                        t = row(col).GetType()
+                    ElseIf t IsNot row(col).GetType() Then
+                        Return "Single Line Text"
+                    End If
+                End If
+            Next
+        End If
+        Select Case Type.GetTypeCode(t)
+            Case TypeCode.Byte, TypeCode.SByte, TypeCode.Int16, TypeCode.UInt16, TypeCode.Int32, TypeCode.UInt32, TypeCode.Int64, TypeCode.UInt64
+                Return "Number"
+            Case TypeCode.Single, TypeCode.Double, TypeCode.Decimal
+                Return "Decimal"
+            Case TypeCode.DateTime
+                Return "Date Time"
+            Case TypeCode.Boolean
+                Return "Checkbox (Decision box)"
+        End Select
+        Return "Single Line Text"
+    End Function
+
+    ''' <summary>
+    ''' Reads the Access foreign keys into lookups, then breaks the lookup cycles.
+    ''' </summary>
+    Private Sub getrelations()
+        Dim keys As DataTable = con.GetOleDbSchemaTable(OleDbSchemaGuid.Foreign_Keys, Nothing)
+        For Each key As DataRow In keys.Rows
+            Dim parent As Form = Nothing, child As Form = Nothing
+            For i As Integer = 0 To frmcount - 1
+                If frm(i).formdisp = key("PK_TABLE_NAME").ToString() Then parent = frm(i)
+                If frm(i).formdisp = key("FK_TABLE_NAME").ToString() Then child = frm(i)
+            Next
+            If parent IsNot Nothing And child IsNot Nothing Then
+                For Each pf As Form.field In parent.flddt
+                    For Each cf As Form.field In child.flddt
+                        If pf IsNot Nothing AndAlso cf IsNot Nothing AndAlso pf.disname = key("PK_COLUMN_NAME").ToString() AndAlso cf.disname = key("FK_COLUMN_NAME").ToString() Then
+                            addRelation(parent, pf, child, cf)
+                        End If
+                    Next
+                Next
+            End If
+        Next
+        For k As Integer = 0 To cycChildForm.Count - 1
+            If rel(k).chilform <> "" Then
+                cyc = New ArrayList
+                cyclicFunction(cycChildForm(k), False)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Makes the child field a lookup to the parent field: rel and cycChildForm keep the relation,
+    ''' in the same order.
+    ''' </summary>
+    Public Sub addRelation(ByVal parent As Form, ByVal parentfield As Form.field, ByVal child As Form, ByVal childfield As Form.field)
+        Dim k As Integer = cycChildForm.Count
+        rel(k) = New relation
+        rel(k).parentform = parent.formname
+        rel(k).parentfield = parentfield.fldname
+        rel(k).chilform = child.formname
+        rel(k).childfield = childfield.fldname
+        cycChildForm.Add(child.formname)
+        childfield.look = True
+        childfield.datatype = "Lookup"
+        childfield.link = parent.formname & "." & parentfield.fldname
+    End Sub
+
+    ''' <summary>
+    ''' Lists the forms, selects the first and enables the upload commands.
+    ''' </summary>
+    Private Sub showForms()
+        Formdg.Rows.Clear()
+        For i As Integer = 0 To frmcount - 1
+            Formdg.Rows.Add(Column8.Image, frm(i).formname)
+        Next
+        SaveToolStripMenuItem1.Enabled = frmcount > 0
+        ToolStripButton2.Enabled = frmcount > 0
+        ToolStripButton3.Enabled = frmcount > 0
+        If frmcount > 0 Then
+            Formdg.CurrentCell = Formdg.Rows(0).Cells(1)
+            showFields()
+        End If
+    End Sub
+
+    Private Sub Formdg_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Formdg.CurrentCellChanged
+        showFields()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the fields of the selected form in field order; newfrmrow is its row.
+    ''' </summary>
+    Private Sub showFields()
+        If Formdg.CurrentRow Is Nothing Then
+            Return
+        End If
+        chk = False
+        datatype.Visible = False
+        ' Clearing ends an edit, which is stored in the form shown until now.
+        Fielddg.Rows.Clear()
+        newfrmrow = Formdg.CurrentRow.Index
+        Dim f As Form = frm(newfrmrow)
+        For j As Integer = 0 To f.fldcount - 1
+            Fielddg.Rows.Add(f.flddt(j).disname, f.flddt(j).datatype, f.flddt(j).desc)
+        Next
+        ' The first row can start editing before its values are set: show them in the editor.
+        Fielddg.RefreshEdit()
+        showField()
+    End Sub
+
+    ''' <summary>
+    ''' The field of the current rows of both grids, or Nothing.
+    ''' </summary>
+    Private Function currentField() As Form.field
+        If Formdg.CurrentRow Is Nothing OrElse Fielddg.CurrentRow Is Nothing Then
+            Return Nothing
+        End If
+        Return frm(newfrmrow).flddt(Fielddg.CurrentRow.Index)
+    End Function
+
+    Private Function isChoice(ByVal type As String) As Boolean
+        Return type = "Combo box (Dropdown)" Or type = "Radio button" Or type = "Multi Select Checkbox" Or type = "Multi Select List"
+    End Function
+
+    ''' <summary>
+    ''' Shows the current field in Field Properties.
+    ''' </summary>
+    Public Sub showField()
+        Dim f As Form.field = currentField()
+        If f Is Nothing Then
+            Return
+        End If
+        fieldna.Text = f.fldname
+        primary.SelectedItem = If(f.prim, "Yes", "No")
+        required.SelectedItem = If(f.req, "Yes", "No")
+        isvisible.SelectedItem = If(f.priv, "Yes", "No")
+        defa.Text = f.def
+        dplace.Text = f.dp.ToString()
+        dplace.Enabled = f.datatype = "Decimal" Or f.datatype = "Currency" Or f.datatype = "Percent"
+        Button3.Enabled = isChoice(f.datatype)
+        lookuprelation.Enabled = f.datatype = "Lookup"
+        link1.Text = If(f.look And f.datatype = "Lookup", f.link, "")
+    End Sub
+
+    Private Sub Fielddg_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Fielddg.CurrentCellChanged
+        showField()
+    End Sub
+
+    ''' <summary>
+    ''' The data type combo covers the Data Type cell while it is current, so that datatype_Leave
+    ''' saves the choice.
+    ''' </summary>
+    Private Sub Fielddg_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Fielddg.CellEnter
+        chk = False
+        If e.ColumnIndex = Column3.Index Then
+            Dim cell As Rectangle = Fielddg.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            datatype.SetBounds(Fielddg.Left + cell.Left, Fielddg.Top + cell.Top, cell.Width, cell.Height)
+            datatype.SelectedItem = Fielddg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            datatype.Visible = True
+            datatype.BringToFront()
+            datatype.Focus()
+            chk = True
+        Else
+            datatype.Visible = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A choice is saved at once; a choice type then asks for its choices.
+    ''' </summary>
+    Private Sub datatype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles datatype.SelectedIndexChanged
+        If chk = True Then
+            datatype_Leave(sender, e)
+            showField()
+            If isChoice(datatype.Text) Then
+                Me.Enabled = False
+                Input.Show()
+            End If
+        End If
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Moving to the Data Type cell lets Input's Cancel fall back through the combo.
+        Fielddg.CurrentCell = Fielddg.CurrentRow.Cells(Column3.Index)
+        Me.Enabled = False
+        Input.Show()
+    End Sub
+
+    Private Sub Fielddg_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Fielddg.CellEndEdit
+        Dim f As Form.field = frm(newfrmrow).flddt(e.RowIndex)
+        Dim value As String = If(Fielddg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "").ToString()
+        If e.ColumnIndex = Column2.Index Then
+            f.disname = value
+        ElseIf e.ColumnIndex = Column4.Index Then
+            f.desc = value
+        End If
+    End Sub
+
+    Private Sub primary_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primary.SelectedIndexChanged, required.SelectedIndexChanged, isvisible.SelectedIndexChanged
+        Dim f As Form.field = currentField()
+        If f IsNot Nothing Then
+            f.prim = primary.Text = "Yes"
+            f.req = required.Text = "Yes"
+            f.priv = isvisible.Text = "Yes"
+        End If
+    End Sub
+
+    Private Sub defa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles defa.TextChanged, dplace.TextChanged
+        Dim f As Form.field = currentField()
+        If f IsNot Nothing Then
+            f.def = defa.Text
+            If IsNumeric(dplace.Text) Then f.dp = CInt(dplace.Text)
+        End If
+    End Sub
+
+    Private Sub RenameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameToolStripMenuItem.Click
+        If Formdg.CurrentRow Is Nothing Then
+            Return
+        End If
+        Dim cell As Rectangle = Formdg.GetCellDisplayRectangle(Column9.Index, Formdg.CurrentRow.Index, False)
+        rename.SetBounds(Formdg.Left + cell.Left, Formdg.Top + cell.Top, cell.Width, cell.Height)
+        rename.Text = frm(Formdg.CurrentRow.Index).formname
+        rename.Visible = True
+        rename.BringToFront()
+        rename.Focus()
+    End Sub
+
+    Private Sub rename_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rename.KeyPress
+        If e.KeyChar = vbCr Then
+            renameForm()
+        Else
+            Login.SetCharacter(e)
+        End If
+    End Sub
+
+    Private Sub rename_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rename.Leave
+        renameForm()
+    End Sub
+
+    ''' <summary>
+    ''' Stores the name in the rename box as the selected form's name, in ds and the relations too.
+    ''' Hiding the box first keeps its Leave from storing it twice.
+    ''' </summary>
+    Private Sub renameForm()
+        If Not rename.Visible Then
+            Return
+        End If
+        rename.Visible = False
+        Try
+            Dim f As Form = frm(Formdg.CurrentRow.Index)
+            If rename.Text = "" Or rename.Text = f.formname Then
+                Return
+            End If
+            ds.Tables(f.formname).TableName = rename.Text
+            For k As Integer = 0 To cycChildForm.Count - 1
+                If rel(k).parentform = f.formname Then rel(k).parentform = rename.Text
+                If rel(k).chilform = f.formname Then rel(k).chilform = rename.Text
+                If cycChildForm(k) = f.formname Then cycChildForm(k) = rename.Text
+            Next
+            f.formname = rename.Text
+            Formdg.CurrentRow.Cells(Column9.Index).Value = f.formname
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error in renaming", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            util.writeToErrorLog("PRILALIO-rename:", ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Imports the tables that the FileMaker data source lists in its FileMaker_Tables table.
+    ''' </summary>
+    Public Sub getDataSourceCon(ByVal dsnstr As String)
+        Try
+            dsCon = New OdbcConnection(dsnstr)
+            dsCon.Open()
+            Dim names As New DataTable
+            odbcDa = New OdbcDataAdapter("SELECT TableName FROM FileMaker_Tables", dsCon)
+            odbcDa.Fill(names)
+            Dim tables As New List(Of DataTable)
+            For Each row As DataRow In names.Rows
+                Dim dt As New DataTable(row("TableName").ToString())
+                odbcDa = New OdbcDataAdapter("SELECT * FROM """ & dt.TableName & """", dsCon)
+                odbcDa.Fill(dt)
+                tables.Add(dt)
+            Next
+            loadTables(tables, "FileMaker")
+            showForms()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Importing", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            util.writeToErrorLog(ex.ToString, ex.Message)
+        Finally
+            If dsCon IsNot Nothing Then dsCon.Close()
+        End Try
+    End Sub
+
+    Private Sub forexporttocreator()
+        ' choice True marks the Creator path, the counterpart of fordb.
+        Login.Label3.Text = "Application Name   :"
+        Login.Button1.Text = "Upload to Evdeza Creator"
+        Login.AcceptButton = Login.Button1
+        Login.choice = True
+        Login.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' The application script for Login.app, one tab-separated line per form and per field, URL
+    ''' encoded for the form field pagecontent.
+    ''' </summary>
+    Public Function loadfile() As StringBuilder
+        Dim script As New StringBuilder
+        script.Append("application" & vbTab & Login.app & vbLf)
+        For i As Integer = 0 To frmcount - 1
+            script.Append("form" & vbTab & frm(i).formname & vbTab & frm(i).formdisp & vbLf)
+            For j As Integer = 0 To frm(i).fldcount - 1
+                With frm(i).flddt(j)
+                    ' A lookup names its parent form and field; the last relation made counts.
+                    Dim parent As String = vbTab
+                    If .datatype = "Lookup" Then
+                        For k As Integer = 0 To cycChildForm.Count - 1
+                            If rel(k).chilform = frm(i).formname And rel(k).childfield = .fldname Then
+                                parent = rel(k).parentform & vbTab & rel(k).parentfield
+                            End If
+                        Next
+                    End If
+                    script.Append(String.Join(vbTab, "field", .fldname, .disname, .datatype, .desc, .req, .prim, .priv, .def, .dp, .option1, parent) & vbLf)
+                End With
+            Next
+        Next
+        Return New StringBuilder(HttpUtility.UrlEncode(script.ToString()))
+    End Function
+
+    ''' <summary>
+    ''' Sends every form's rows as records of the application that Login created, then reports how
+    ''' many were migrated. A form that fails is logged and the others go on.
+    ''' </summary>
+    Public Sub transferdata()
+        migrationcount = 0
+        Login.LoadingMsg.Visible = True
+        Login.LoadingMsg.BringToFront()
+        Login.ProgressBar1.Visible = True
+        For i As Integer = 0 To frmcount - 1
+            Try
+                sendRecords(Login.app, frm(i).formname, frm(i), ds.Tables(frm(i).formname))
+            Catch ex As Exception
+                util.writeToErrorLog("PRILALIO-transferdata:", ex.Message)
+            End Try
+            Login.ProgressBar1.Value = (i + 1) * 100 \ frmcount
+            Application.DoEvents()
+        Next
+        Login.LoadingMsg.Visible = False
+        Login.ProgressBar1.Value = 0
+        Login.ProgressBar1.Visible = False
+        Login.Visible = False
+        Me.Enabled = True
+        MessageBox.Show(migrationcount & " records are migrated to the application " & Login.app & ".", "Successfully migrated", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Adds each row of tbl as a record of the form formLink of the application appLink, owned by
+    ''' userLoginName: values by column position, named by the fields of f. Each record added
+    ''' counts in migrationcount; a refused record raises an exception with the reply.
+    ''' </summary>
+    Public Sub sendRecords(ByVal appLink As String, ByVal formLink As String, ByVal f As Form, ByVal tbl As DataTable)
+        Dim url As String = creatorUrl & "/api/" & userLoginName & "/xml/" & appLink & "/form/" & formLink & "/record/add/"
+        For Each row As DataRow In tbl.Rows
+            Dim param As New StringBuilder("authtoken=" & Login.authtoken & "&scope=creatorapi")
+            For j As Integer = 0 To f.fldcount - 1
+                param.Append("&" & HttpUtility.UrlEncode(f.flddt(j).fldname) & "=" & HttpUtility.UrlEncode(row(j).ToString()))
+            Next
+            Dim reply As String = util.getResponseFromUrl(url, param.ToString())
+            If Not reply.Contains("<status>Success</status>") Then
+                Throw New Exception(reply)
+            End If
+            migrationcount += 1
+        Next
     End Sub
 
     Public Class Form

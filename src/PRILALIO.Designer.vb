@@ -107,6 +107,7 @@ Partial Class PRILALIO
         Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.HelpToolStripButton = New System.Windows.Forms.ToolStripButton
         Me.DataGridViewImageColumn2 = New System.Windows.Forms.DataGridViewImageColumn
@@ -1067,7 +1068,7 @@ Partial Class PRILALIO
         '
         Me.ToolStrip1.GripMargin = New System.Windows.Forms.Padding(6)
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(14, 14)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripSeparator2, Me.HelpToolStripButton})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator2, Me.HelpToolStripButton})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -1100,6 +1101,17 @@ Partial Class PRILALIO
         Me.ToolStripButton2.Size = New System.Drawing.Size(23, 22)
         Me.ToolStripButton2.Text = "Upload  to Evdeza Creator"
         Me.ToolStripButton2.ToolTipText = "Upload to Evdeza Creator"
+        '
+        'ToolStripButton3
+        '
+        Me.ToolStripButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton3.Enabled = False
+        Me.ToolStripButton3.Image = My.Resources.Resources.icon_db_table
+        Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton3.Text = "Upload to Evdeza Reports"
+        Me.ToolStripButton3.ToolTipText = "Upload to Evdeza Reports"
         '
         'ToolStripSeparator2
         '

@@ -95,6 +95,7 @@ Partial Public Class PRILALIO
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents Column8 As System.Windows.Forms.DataGridViewImageColumn
@@ -113,6 +114,7 @@ Partial Public Class PRILALIO
     Public service As String = "Evdeza"
     Public creatorUrl As String = "https://creator." + service.ToLower() + ".eu"
     Public iamUrl As String = "https://accounts.evdeza.eu"
+    Public reportsUrl As String = "https://reports.evdeza.com"
     Public zuId As String = ""
     Public spaceId As String = ""
     Public userName As String = ""
@@ -202,6 +204,12 @@ Partial Public Class PRILALIO
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The editing boxes show only over the cell that they edit.
+        datatype.Visible = False
+        rename.Visible = False
+        iamUrl = setting("iamUrl", iamUrl)
+        creatorUrl = setting("creatorUrl", creatorUrl)
+        reportsUrl = setting("reportsUrl", reportsUrl)
     End Sub
 
     'Form overrides dispose to clean up the component list.

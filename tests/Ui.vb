@@ -1,0 +1,76 @@
+Imports System.Reflection
+
+''' <summary>
+''' Test helper: each test starts from fresh forms, and the modal windows that the program opens are
+''' answered from a timer, as a user would: a message box is read and closed, a file dialog opens
+''' FileToOpen or is cancelled when it is Nothing.
+''' </summary>
+Public MustInherit Class UiTest
+    ''' <summary>
+    ''' "caption: text" of each message box shown, in order.
+    ''' </summary>
+    Public Shared Messages As New List(Of String)
+    Public Shared FileToOpen As String
+    Private Shared WithEvents ticker As Timer
+
+    Protected Sub New()
+        Messages.Clear()
+        FileToOpen = Nothing
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        With ZALVEREX.My.MyProject.Forms
+            .PRILALIO = Nothing
+            .Login = Nothing
+            .XlsDataImport = Nothing
+            .DataSource = Nothing
+        End With
+        If ticker Is Nothing Then
+            ticker = New Timer With {.Interval = 100}
+            ticker.Start()
+        End If
+    End Sub
+
+    Protected ReadOnly Property Main As ZALVEREX.PRILALIO
+        Get
+            Return ZALVEREX.My.MyProject.Forms.PRILALIO
+        End Get
+    End Property
+
+    Private Shared Sub answer(ByVal sender As Object, ByVal e As EventArgs) Handles ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Select Case f.GetType().Name
+                Case "MessageBoxForm"
+                    Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                    Messages.Add(f.Text & ": " & text)
+                    f.Close()
+                Case "DialogForm"
+                    If FileToOpen IsNot Nothing Then
+                        controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToOpen
+                    End If
+                    controls(f).OfType(Of Button).First(Function(b) b.Text = If(FileToOpen Is Nothing, "Cancel", "Open")).PerformClick()
+            End Select
+        Next
+    End Sub
+
+    Private Shared Function controls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(controls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Lets the program handle its pending events for a while.
+    ''' </summary>
+    Protected Shared Sub Pump(Optional ByVal milliseconds As Integer = 300)
+        Dim until = DateTime.Now.AddMilliseconds(milliseconds)
+        Do While DateTime.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Protected Shared Function TempFile(ByVal name As String, ByVal text As String) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        IO.File.WriteAllText(path, text)
+        Return path
+    End Function
+End Class
