@@ -61,8 +61,9 @@ Public Class Login
             Dim param As String = "PASSWORD=" & HttpUtility.UrlEncode(TextBox3.Text) & "&EMAIL_ID=" & HttpUtility.UrlEncode(TextBox2.Text)
             Dim res1 As String = ""
             ' This local hides the class field of the same name, so the field is never set by this
-            ' handler.
-            Dim res As String = Nothing
+            ' handler. It starts empty: the ticket path leaves it so, and a refused ticket sign-in
+            ' then reaches the general message below.
+            Dim res As String = ""
             If choice Then
                 res = util.getResponseFromUrl(url, param)
                 Try

@@ -31,6 +31,51 @@ Public MustInherit Class UiTest
         End If
     End Sub
 
+    ''' <summary>
+    ''' The stand-in of the Evdeza services, hosted in the tests' process on a free port.
+    ''' </summary>
+    Protected Shared ReadOnly Service As New EvdezaService.Service(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "users.txt"))
+    Protected Shared ReadOnly ServiceUrl As String = startService()
+
+    Private Shared Function startService() As String
+        Dim port = FreePort()
+        Service.Start(port)
+        Return "http://127.0.0.1:" & port
+    End Function
+
+    Protected Shared Function FreePort() As Integer
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        FreePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+    End Function
+
+    ''' <summary>
+    ''' Shows the main window with the service addresses pointing at the stand-in, and imports a CSV
+    ''' file of that name and text.
+    ''' </summary>
+    Protected Sub ImportCsv(ByVal name As String, ByVal text As String)
+        Main.Show()
+        Main.iamUrl = ServiceUrl
+        Main.creatorUrl = ServiceUrl
+        Main.reportsUrl = ServiceUrl
+        FileToOpen = TempFile(name, text)
+        Main.ImportXLSDatabaseToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Fills in the open Login window and clicks its sign-in button.
+    ''' </summary>
+    Protected Shared Sub SignIn(ByVal appName As String, ByVal user As String, ByVal password As String)
+        With ZALVEREX.My.MyProject.Forms.Login
+            Assert.True(.Visible)
+            .TextBox1.Text = appName
+            .TextBox2.Text = user
+            .TextBox3.Text = password
+            .Button1.PerformClick()
+        End With
+    End Sub
+
     Protected ReadOnly Property Main As ZALVEREX.PRILALIO
         Get
             Return ZALVEREX.My.MyProject.Forms.PRILALIO
