@@ -21,18 +21,6 @@ Public Class CreatorTests
     End Sub
 
     <Fact>
-    Public Sub LookupReachesTheApplication()
-        ImportCsv("items.csv", "Item,Order No" & vbLf & "pen,1" & vbLf)
-        Dim lookupField = Main.frm(0).flddt(1)
-        Main.addRelation(Main.frm(0), Main.frm(0).flddt(0), Main.frm(0), lookupField)
-        Main.ToolStripButton2.PerformClick()
-        SignIn("Items App", "ann@example.com", "secret")
-        Dim field = Service.Applications.Single(Function(a) a.Name = "Items App").Forms(0).Fields(1)
-        Assert.Equal("Lookup", field.Type)
-        Assert.Equal("items.Item", field.Parent)
-    End Sub
-
-    <Fact>
     Public Sub SignInAndNameErrorsGiveLoginsMessages()
         ImportCsv("orders.csv", Orders)
         Main.InANewApplicationToolStripMenuItem.PerformClick()

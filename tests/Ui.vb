@@ -1,3 +1,4 @@
+Imports System.IO.Compression
 Imports System.Reflection
 
 ''' <summary>
@@ -24,6 +25,8 @@ Public MustInherit Class UiTest
             .Login = Nothing
             .XlsDataImport = Nothing
             .DataSource = Nothing
+            .Input = Nothing
+            .LOOKUP = Nothing
         End With
         If ticker Is Nothing Then
             ticker = New Timer With {.Interval = 100}
@@ -52,14 +55,18 @@ Public MustInherit Class UiTest
 
     ''' <summary>
     ''' Shows the main window with the service addresses pointing at the stand-in, and imports a CSV
-    ''' file of that name and text.
+    ''' file (of that name and text).
     ''' </summary>
     Protected Sub ImportCsv(ByVal name As String, ByVal text As String)
+        ImportFile(TempFile(name, text))
+    End Sub
+
+    Protected Sub ImportFile(ByVal path As String)
         Main.Show()
         Main.iamUrl = ServiceUrl
         Main.creatorUrl = ServiceUrl
         Main.reportsUrl = ServiceUrl
-        FileToOpen = TempFile(name, text)
+        FileToOpen = path
         Main.ImportXLSDatabaseToolStripMenuItem.PerformClick()
     End Sub
 
@@ -112,6 +119,30 @@ Public MustInherit Class UiTest
             Threading.Thread.Sleep(10)
         Loop
     End Sub
+
+    ''' <summary>
+    ''' A workbook of two sheets, written as Excel writes it: shared strings and numbers.
+    ''' </summary>
+    Protected Shared Function Workbook() As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "people.xlsx")
+        IO.File.Delete(path)
+        Dim ns = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"""
+        Dim rels = "xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
+        Dim parts As New Dictionary(Of String, String) From {
+            {"xl/workbook.xml", $"<workbook {ns} {rels}><sheets><sheet name=""Staff List"" sheetId=""1"" r:id=""rId1""/><sheet name=""Rooms"" sheetId=""2"" r:id=""rId2""/></sheets></workbook>"},
+            {"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Target=""worksheets/sheet1.xml""/><Relationship Id=""rId2"" Target=""/xl/worksheets/sheet2.xml""/></Relationships>"},
+            {"xl/sharedStrings.xml", $"<sst {ns}><si><t>Full Name</t></si><si><t>Salary</t></si><si><t>Ann</t></si><si><t>Bob</t></si></sst>"},
+            {"xl/worksheets/sheet1.xml", $"<worksheet {ns}><sheetData><row r=""1""><c r=""A1"" t=""s""><v>0</v></c><c r=""B1"" t=""s""><v>1</v></c></row><row r=""2""><c r=""A2"" t=""s""><v>2</v></c><c r=""B2""><v>1200.5</v></c></row><row r=""3""><c r=""A3"" t=""s""><v>3</v></c><c r=""B3""><v>900</v></c></row></sheetData></worksheet>"},
+            {"xl/worksheets/sheet2.xml", $"<worksheet {ns}><sheetData><row r=""1""><c r=""A1"" t=""inlineStr""><is><t>Room</t></is></c></row><row r=""2""><c r=""A2"" t=""inlineStr""><is><t>Blue</t></is></c></row></sheetData></worksheet>"}}
+        Using zip = ZipFile.Open(path, ZipArchiveMode.Create)
+            For Each p In parts
+                Using w As New IO.StreamWriter(zip.CreateEntry(p.Key).Open())
+                    w.Write(p.Value)
+                End Using
+            Next
+        End Using
+        Return path
+    End Function
 
     Protected Shared Function TempFile(ByVal name As String, ByVal text As String) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name)

@@ -3,6 +3,7 @@
 # The last line reads "N passed, N failed"; the exit status is non-zero when a test fails.
 set -eo pipefail
 cd "$(dirname "$0")/.."
+bash stubs/filemaker/setup.sh
 dotnet build tests/ZALVEREX.Tests.vbproj -nologo -v q
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 log=$(mktemp)
