@@ -32,10 +32,12 @@ Partial Public Class PRILALIO
                         If frm(i).formname = childFrm Then
                             For j = 0 To frm(i).fldcount - 1
                                 If frm(i).flddt(j).fldname = rel(p).childfield Then
-                                    ' Clearing the child form and the lookup flag together removes
-                                    ' this relation from the cycle. The field keeps its name but
-                                    ' loses its lookup type.
+                                    ' Clearing the child form (in rel and cycChildForm) and the
+                                    ' lookup flag together removes this relation from the cycle, so
+                                    ' that later walks end here. The field keeps its name but loses
+                                    ' its lookup type.
                                     rel(p).chilform = ""
+                                    cycChildForm(p) = ""
                                     frm(i).flddt(j).look = False
                                     frm(i).flddt(j).datatype = "Single Line Text"
                                     Exit For
@@ -46,10 +48,12 @@ Partial Public Class PRILALIO
                     Next
                     loopstop = True
                 Else
+                    ' The walk goes on to the parent while it is a child form too.
                     If cycChildForm.Contains(rel(p).parentform) Then
                         cyc.Add(childFrm)
+                    Else
+                        loopstop = True
                     End If
-                    loopstop = True
                 End If
             Else
                 loopstop = True
@@ -711,21 +715,26 @@ Partial Public Class PRILALIO
         End If
     End Sub
 
-    Private Sub primary_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primary.SelectedIndexChanged, required.SelectedIndexChanged, isvisible.SelectedIndexChanged
-        Dim f As Form.field = currentField()
-        If f IsNot Nothing Then
-            f.prim = primary.Text = "Yes"
-            f.req = required.Text = "Yes"
-            f.priv = isvisible.Text = "Yes"
-        End If
+    ' Each control stores only its own property, so that showing a field writes back its own
+    ' values and nothing of the field shown before.
+    Private Sub primary_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primary.SelectedIndexChanged
+        If currentField() IsNot Nothing Then currentField().prim = primary.Text = "Yes"
     End Sub
 
-    Private Sub defa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles defa.TextChanged, dplace.TextChanged
-        Dim f As Form.field = currentField()
-        If f IsNot Nothing Then
-            f.def = defa.Text
-            If IsNumeric(dplace.Text) Then f.dp = CInt(dplace.Text)
-        End If
+    Private Sub required_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles required.SelectedIndexChanged
+        If currentField() IsNot Nothing Then currentField().req = required.Text = "Yes"
+    End Sub
+
+    Private Sub isvisible_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles isvisible.SelectedIndexChanged
+        If currentField() IsNot Nothing Then currentField().priv = isvisible.Text = "Yes"
+    End Sub
+
+    Private Sub defa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles defa.TextChanged
+        If currentField() IsNot Nothing Then currentField().def = defa.Text
+    End Sub
+
+    Private Sub dplace_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dplace.TextChanged
+        If currentField() IsNot Nothing And IsNumeric(dplace.Text) Then currentField().dp = CInt(dplace.Text)
     End Sub
 
     Private Sub RenameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameToolStripMenuItem.Click

@@ -79,7 +79,10 @@ Public Class FieldTests
         Assert.True(price.prim And price.req And price.priv)
         Assert.Equal("0.00", price.def)
         Assert.Equal(3, price.dp)
-        Assert.Equal("What was sold", Main.frm(0).flddt(0).desc)
+        Dim item = Main.frm(0).flddt(0)
+        Assert.Equal("What was sold", item.desc)
+        Assert.False(item.prim Or item.req Or item.priv)
+        Assert.Equal(2, item.dp)
         Assert.Equal({"Yes", "Yes", "Yes", "0.00", "3", "Price"}, {Main.primary.Text, Main.required.Text, Main.isvisible.Text, Main.defa.Text, Main.dplace.Text, Main.fieldna.Text})
     End Sub
 
