@@ -9,20 +9,10 @@ Public Class XlsDataImport
 
     Private Sub XlsDataImport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            For i As Integer = 0 To PRILALIO.frmcount - 1
-                tableList.Items.Add(PRILALIO.frm(i).formname)
-            Next
-            If tableList.Items.Count > 0 Then
-                tableList.SelectedIndex = 0
-            End If
+            fill(tableList, PRILALIO.frm.Take(PRILALIO.frmcount).Select(Function(f) f.formname))
             Dim appurl As String = PRILALIO.creatorUrl & "/api/xml/applications/scope=creatorapi&serviceName=migrationTool&authtoken=" & Login.authtoken
             applications = util.parserXml(appurl, "/response/result/application_list/applications/application", "application_name", "link_name", "application", False, False)
-            For Each name As String In applications.Keys
-                appList.Items.Add(name)
-            Next
-            If appList.Items.Count > 0 Then
-                appList.SelectedIndex = 0
-            End If
+            fill(appList, applications.Keys)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error in reading applications", MessageBoxButtons.OK, MessageBoxIcon.Error)
             util.writeToErrorLog("XlsDataImport-load:", ex.Message)
@@ -34,16 +24,20 @@ Public Class XlsDataImport
             formList.Items.Clear()
             Dim formurl As String = PRILALIO.creatorUrl & "/api/xml/" & applications(appList.Text) & "/formsandviews/scope=creatorapi&authtoken=" & Login.authtoken
             forms = util.parserXml(formurl, "/response/result/application/formlist/form", "displayname", "componentname", "form", False, False)
-            For Each name As String In forms.Keys
-                formList.Items.Add(name)
-            Next
-            If formList.Items.Count > 0 Then
-                formList.SelectedIndex = 0
-            End If
+            fill(formList, forms.Keys)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error in reading forms", MessageBoxButtons.OK, MessageBoxIcon.Error)
             util.writeToErrorLog("XlsDataImport-forms:", ex.Message)
         End Try
+    End Sub
+
+    Private Sub fill(ByVal list As ComboBox, ByVal names As IEnumerable)
+        For Each name As String In names
+            list.Items.Add(name)
+        Next
+        If list.Items.Count > 0 Then
+            list.SelectedIndex = 0
+        End If
     End Sub
 
     ''' <summary>
