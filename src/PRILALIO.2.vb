@@ -379,6 +379,7 @@ Partial Public Class PRILALIO
         Try
             Dim tables As New List(Of DataTable)
             Dim file As String = dialog.FileName
+            Dim csv As Boolean = file.ToLower().EndsWith(".csv")
             If kind = "Access" Then
                 ' ACE opens both formats; Jet only the older .mdb.
                 Dim provider As String = If(file.ToLower().EndsWith(".accdb"), "Microsoft.ACE.OLEDB.12.0", "Microsoft.Jet.OLEDB.4.0")
@@ -391,7 +392,7 @@ Partial Public Class PRILALIO
                     da.Fill(dt)
                     tables.Add(dt)
                 Next
-            ElseIf file.ToLower().EndsWith(".csv") Then
+            ElseIf csv Then
                 readCsv(file, tables)
             Else
                 readExcel(file, tables)
@@ -399,7 +400,7 @@ Partial Public Class PRILALIO
             If tables.Count = 0 Then
                 Throw New Exception("No table was found in " & file)
             End If
-            csvFileType = file.ToLower().EndsWith(".csv")
+            csvFileType = csv
             applicationname = file
             loadTables(tables, kind)
             If kind = "Access" Then
@@ -596,9 +597,9 @@ Partial Public Class PRILALIO
         SaveToolStripMenuItem1.Enabled = frmcount > 0
         ToolStripButton2.Enabled = frmcount > 0
         ToolStripButton3.Enabled = frmcount > 0
+        ' Selecting the first table shows its fields (Formdg_CurrentCellChanged).
         If frmcount > 0 Then
             Formdg.CurrentCell = Formdg.Rows(0).Cells(1)
-            showFields()
         End If
     End Sub
 
