@@ -401,7 +401,7 @@ Partial Public Class PRILALIO
                 Throw New Exception("No table was found in " & file)
             End If
             csvFileType = csv
-            applicationname = file
+            applicationname = IO.Path.GetFileName(file)
             loadTables(tables, kind)
             If kind = "Access" Then
                 getprimary()

@@ -7,9 +7,10 @@ Public Class ReportsTests
     Public Sub TablesReachTheNewDatabaseWithEveryRow()
         ImportCsv("sales.csv", Orders)
         Main.ToolStripButton3.PerformClick()
-        SignIn("salesdb", "ann@example.com", "secret")
+        ' The name that Login proposes is kept: the file's name without its folder.
+        SignIn(ZALVEREX.My.MyProject.Forms.Login.TextBox1.Text, "ann@example.com", "secret")
         Assert.Equal({"Successfully migrated: Database is successfully created into your Evdeza Reports."}, Messages)
-        Dim rows = Service.Databases("ann@example.com/salesdb")("sales")
+        Dim rows = Service.Databases("ann@example.com/sales.csv")("sales")
         Assert.Equal({"Order_No", "Note"}, rows(0))
         Assert.Equal({"1", "say ""hi"", then go"}, rows(1))
         Assert.Equal({"2", ""}, rows(2))
