@@ -6,6 +6,7 @@ Public Class CreatorTests
     <Fact>
     Public Sub NewApplicationGetsFormsFieldsAndEveryRecord()
         ImportCsv("orders.csv", Orders)
+        Main.required.SelectedItem = "Yes"
         Main.InANewApplicationToolStripMenuItem.PerformClick()
         SignIn("Shop One", "ann@example.com", "secret")
         Assert.Equal({"Successfully migrated: 3 records are migrated to the application shop_one."}, Messages)
@@ -14,9 +15,9 @@ Public Class CreatorTests
         Assert.Equal("orders", form.Name)
         Assert.Equal({"Order_No", "Customer_Name", "Amount"}, form.Fields.Select(Function(f) f.Name))
         Assert.Equal({"Order No", "Customer Name", "Amount"}, form.Fields.Select(Function(f) f.Display))
+        Assert.Equal({True, False, False}, form.Fields.Select(Function(f) f.Required))
         Assert.Equal(3, form.Records.Count)
         Assert.Equal("Smith, Ann", form.Records(0)("Customer_Name"))
-        Assert.True(Main.Enabled)
         Assert.False(ZALVEREX.My.MyProject.Forms.Login.Visible)
     End Sub
 

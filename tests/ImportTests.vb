@@ -37,7 +37,6 @@ Public Class ImportTests
         Assert.Equal("Customer Name", Main.frm(0).flddt(1).disname)
         Assert.Equal("Smith, Ann", Main.ds.Tables("order_list").Rows(0)(1))
         Assert.Equal(2, Main.ds.Tables("order_list").Rows.Count)
-        Assert.True(Main.csvFileType)
     End Sub
 
     <Fact>

@@ -110,17 +110,6 @@ Public MustInherit Class UiTest
     End Function
 
     ''' <summary>
-    ''' Lets the program handle its pending events for a while.
-    ''' </summary>
-    Protected Shared Sub Pump(Optional ByVal milliseconds As Integer = 300)
-        Dim until = DateTime.Now.AddMilliseconds(milliseconds)
-        Do While DateTime.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
-    ''' <summary>
     ''' A workbook of two sheets, written as Excel writes it: shared strings and numbers.
     ''' </summary>
     Protected Shared Function Workbook() As String

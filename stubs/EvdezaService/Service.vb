@@ -15,7 +15,22 @@ Public Class Program
 End Class
 
 Public Class Field
-    Public Name, Display, Type, Parent As String
+    Public Name, Display, Type, Parent, Description, DefaultValue, Choices As String
+    Public Required, Unique, AdminOnly As Boolean
+    Public Decimals As Integer
+
+    ''' <summary>
+    ''' The field as the log shows it: name, type and the properties that are set, e.g.
+    ''' "Floor Decimal unique required default 1 decimals 0".
+    ''' </summary>
+    Public Overrides Function ToString() As String
+        Return Name & " " & Type & If(Type = "Lookup", " of " & Parent, "") &
+            If(Description <> "", " description """ & Description & """", "") &
+            If(Choices <> "", " choices " & Choices, "") &
+            If(Unique, " unique", "") & If(Required, " required", "") & If(AdminOnly, " admin only", "") &
+            If(DefaultValue <> "", " default " & DefaultValue, "") &
+            If({"Decimal", "Percent", "Currency"}.Contains(Type), " decimals " & Decimals, "")
+    End Function
 End Class
 
 Public Class AppForm
@@ -199,7 +214,8 @@ Public Class Service
                 current = New AppForm With {.Name = f(1), .Display = f(2)}
                 app.Forms.Add(current)
             ElseIf f(0) = "field" And f.Length = 13 AndAlso current IsNot Nothing AndAlso types.Contains(f(3)) Then
-                current.Fields.Add(New Field With {.Name = f(1), .Display = f(2), .Type = f(3), .Parent = f(11) & "." & f(12)})
+                current.Fields.Add(New Field With {.Name = f(1), .Display = f(2), .Type = f(3), .Description = f(4), .Required = f(5) = "True",
+                    .Unique = f(6) = "True", .AdminOnly = f(7) = "True", .DefaultValue = f(8), .Decimals = CInt(f(9)), .Choices = f(10), .Parent = f(11) & "." & f(12)})
             Else
                 Return "result=FAILURE,The script can't be read at: " & line
             End If
@@ -218,7 +234,7 @@ Public Class Service
             Return "result=FAILURE,An application named " & app.Name & " already exists"
         End If
         Applications.Add(app)
-        log("application " & app.Link & " created for " & user & ": " & String.Join("; ", app.Forms.Select(Function(x) x.Name & " (" & String.Join(", ", x.Fields.Select(Function(y) y.Name & " " & y.Type & If(y.Type = "Lookup", " of " & y.Parent, ""))) & ")")))
+        log("application " & app.Link & " created for " & user & ": " & String.Join("; ", app.Forms.Select(Function(x) x.Name & " (" & String.Join(", ", x.Fields) & ")")))
         Return "result=SUCCESS" & vbLf & "link_name=" & app.Link & vbLf
     End Function
 
