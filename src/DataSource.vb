@@ -35,20 +35,18 @@ Public Class DataSource
                 Exit Sub
             End If
 
-            ' This is set before the connection test, so it holds the DSN name even when the test
-            ' fails.
-            PRILALIO.applicationname = dsNameTxt
-
             dsnstr = "dsn=" & dsNameTxt & ";uid=" & usrname & ";pwd=" & passwd & ";"
             Dim dbcon As New OdbcConnection(dsnstr)
-            ' Opening once tests the DSN and credentials. A failure goes to the catch, so
-            ' getDataSourceCon is not reached.
+            ' Opening once tests the DSN and credentials. A failure goes to the catch, so neither
+            ' the name nor the result is set and getDataSourceCon is not reached.
             dbcon.Open()
             dbcon.Close()
 
+            PRILALIO.applicationname = dsNameTxt
             Me.Dispose()
 
             PRILALIO.getDataSourceCon(dsnstr)
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
 
@@ -56,8 +54,6 @@ Public Class DataSource
             util.writeToErrorLog(ex.ToString, ex.Message)
 
         End Try
-
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Cancel_Button.Click

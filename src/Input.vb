@@ -12,7 +12,7 @@ Public Class Input
                     option1 += """" & Trim(itemlist.Lines(i)) & ""","
                 End If
             Next
-            If (Trim(itemlist.Text).Equals("")) Then
+            If option1 = "" Then
                 option1 = """Option 1"",""Option 2"",""Option 3"","
             End If
             ' Drops the final comma, e.g. "a","b", becomes "a","b".
@@ -56,9 +56,10 @@ Public Class Input
             End If
             itemlist.Text = PRILALIO.frm(form).flddt(field).option1
             ' Turns the stored list back into one choice per line, e.g. "Choice 1","Choice 2"
-            ' becomes Choice 1 and Choice 2.
-            itemlist.Text = Replace(itemlist.Text, """", "")
-            itemlist.Text = Replace(itemlist.Text, ",", vbCrLf)
+            ' becomes Choice 1 and Choice 2. Only the quotes around each choice go, so "a, b"
+            ' stays one choice.
+            itemlist.Text = Replace(itemlist.Text, """,""", vbCrLf)
+            itemlist.Text = itemlist.Text.Substring(1, itemlist.Text.Length - 2)
         Catch ex As Exception
             Util.writeToErrorLog("Input-load", ex.Message)
         End Try

@@ -182,11 +182,14 @@ Partial Public Class PRILALIO
             Login.ProgressBar1.Value = 0
             MessageBox.Show("Database is successfully created into your Evdeza Reports.", "Successfully migrated", MessageBoxButtons.OK, MessageBoxIcon.Information)
             status = True
-        Catch ex As Net.WebException
+        Catch ex As Exception
             ' The create-failed message is shown only when the failure came before dbcreated was
-            ' set. A failed table upload is only logged.
+            ' set. A failed table upload gets the upload message, and the tables after it are not
+            ' sent.
             If dbcreated = False Then
                 MessageBox.Show("There is already exists an Database with the same name. Try giving a different name.", "Error in creating Application", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                MessageBox.Show("Unable to upload. Please contact support@helpdesk.example for assistance.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             Login.Enabled = True
             Login.ProgressBar1.Value = 0
@@ -240,6 +243,7 @@ Partial Public Class PRILALIO
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         uploadRec = False
+        deleteAuthtoken()
         Login.Dispose()
         fordb()
     End Sub

@@ -21,11 +21,15 @@ Public Class FieldTests
         ImportCsv("colours.csv", "Name,Colour,Size" & vbLf & "a,red,S" & vbLf)
         ChooseType(1, "Radio button")
         Assert.False(Main.Enabled)
-        Forms.Input.itemlist.Text = "Red" & vbCrLf & vbCrLf & " Blue "
+        Forms.Input.itemlist.Text = "Red, dark" & vbCrLf & vbCrLf & " Blue "
         Forms.Input.OK.PerformClick()
         Dim colour = Main.frm(0).flddt(1)
         Assert.Equal("Radio button", colour.datatype)
-        Assert.Equal("""Red"",""Blue""", colour.option1)
+        Assert.Equal("""Red, dark"",""Blue""", colour.option1)
+        Main.Button3.PerformClick()
+        Assert.Equal("Red, dark" & vbCrLf & "Blue", Forms.Input.itemlist.Text)
+        Forms.Input.OK.PerformClick()
+        Assert.Equal("""Red, dark"",""Blue""", colour.option1)
         Assert.True(colour.opt)
         Assert.True(Main.Enabled)
         Assert.True(Main.Button3.Enabled)

@@ -40,8 +40,14 @@ Public Class FileMakerTests
         dialog.dsName.Text = "FileMakerSample"
         dialog.userID.Text = ""
         dialog.OK_Button.PerformClick()
-        Assert.Equal({"Invalid Field value: Specify a valid datasource name", "Invalid Field value: User ID must be specified"}, Messages)
+        dialog.dsName.Text = "NoSuchDsn"
+        dialog.userID.Text = "admin"
+        dialog.OK_Button.PerformClick()
+        Assert.Equal({"Invalid Field value: Specify a valid datasource name", "Invalid Field value: User ID must be specified"}, Messages.Take(2))
+        Assert.StartsWith("Error Importing: ", Messages(2))
         Assert.Equal(0, Main.frmcount)
+        Assert.Null(Main.applicationname)
+        Assert.Equal(DialogResult.None, dialog.DialogResult)
     End Sub
 
     <Fact>
