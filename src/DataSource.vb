@@ -8,7 +8,7 @@ Public Class DataSource
 
     Private util As New Util
 
-    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal ByValfRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
+    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal fRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
         Try
@@ -72,7 +72,7 @@ Public Class DataSource
         Try
             Dim rootKey As RegistryKey
             Dim valueName As String
-            Dim dsnldriver As String
+            Dim dsnDriver As String
 
             ' The list is cleared first so that reloading after createDSN adds no duplicate
             ' entries.
@@ -101,15 +101,15 @@ Public Class DataSource
                         If Not rootKey Is Nothing Then
                             ' Under ODBC Data Sources each value name is a DSN and its data is
                             ' that DSN's driver name.
-                            Dim subKeyNames() As String = rootKey.GetValueNames()
+                            Dim valueNames() As String = rootKey.GetValueNames()
 
-                            For i As Integer = 0 To subKeyNames.Length - 1 Step 1
+                            For i As Integer = 0 To valueNames.Length - 1 Step 1
 
-                                valueName = subKeyNames(i)
-                                dsnldriver = CType(rootKey.GetValue(valueName), String)
+                                valueName = valueNames(i)
+                                dsnDriver = CType(rootKey.GetValue(valueName), String)
 
                                 ' The driver name must match exactly, including case.
-                                If dsnldriver = "FileMaker ODBC" Then
+                                If dsnDriver = "FileMaker ODBC" Then
                                     dsName.Items.Add(valueName)
                                 End If
 

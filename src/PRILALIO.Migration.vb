@@ -305,7 +305,7 @@ Partial Public Class PRILALIO
     Private Sub Formdg_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Formdg.CellContentClick
         tblname = Formdg.CurrentCell.Value
     End Sub
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub PRILALIO_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         deleteAuthtoken()
     End Sub
     ''' <summary>
