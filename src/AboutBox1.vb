@@ -1,12 +1,6 @@
 Public NotInheritable Class AboutBox1
     Private Sub AboutBox1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Set the title of the form.
-        Dim ApplicationTitle As String
-        If My.Application.Info.Title <> "" Then
-            ApplicationTitle = My.Application.Info.Title
-        Else
-            ApplicationTitle = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
-        End If
         Me.Text = String.Format("About {0}", "Evdeza Creator Migration Tool")
         ' Initialize all of the text displayed on the About Box.
         Me.LabelProductName.Text = "Evdeza Creator Migration Tool"

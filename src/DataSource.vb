@@ -129,7 +129,7 @@ Public Class DataSource
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString(), "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             util.writeToErrorLog(ex.ToString, ex.Message)
             Exit Sub
         End Try
@@ -151,7 +151,7 @@ Public Class DataSource
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString(), "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             util.writeToErrorLog(ex.ToString, ex.Message)
             Exit Sub
         End Try

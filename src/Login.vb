@@ -103,7 +103,6 @@ Public Class Login
 
             End If
 
-            Dim list As ArrayList = New ArrayList()
             m = False
             ApplicationNameList = New Hashtable()
             ' Any other result counts as a successful sign-in. On the ticket path, res1 is
@@ -128,10 +127,10 @@ Public Class Login
                                 MessageBox.Show("There is already exists an application with the same name. Try giving a different name.", "Error in creating Application", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                                 TextBox1.Text = ""
                                 ProgressBar1.Value = 0
-                                ProgressBar1.Visible = "False"
+                                ProgressBar1.Visible = False
                                 Return
                             End If
-                            Dim content As StringBuilder = New StringBuilder()
+                            Dim content As StringBuilder
                             ProgressBar1.Value = 15
                             content = PRILALIO.loadfile()
                             ProgressBar1.Value = 25
@@ -169,7 +168,7 @@ Public Class Login
                                     TextBox2.Text = ""
                                     TextBox3.Text = ""
                                     ProgressBar1.Value = 0
-                                    ProgressBar1.Visible = "False"
+                                    ProgressBar1.Visible = False
                                     PRILALIO.transferdata()
                                 Else
                                     ' A reply beginning with "result" shows only the text after
@@ -255,7 +254,7 @@ Public Class Login
                 TextBox2.Text = ""
                 TextBox3.Text = ""
                 ProgressBar1.Value = 0
-                ProgressBar1.Visible = "False"
+                ProgressBar1.Visible = False
 
 
             End If

@@ -120,13 +120,12 @@ Partial Public Class PRILALIO
     ''' </summary>
     Public Sub exportToDB(ByVal ticket As String)
         Dim client As System.Net.WebClient
-        Dim response As Byte()
         Dim dbcreated As Boolean = False
         Try
             Login.Enabled = False
             client = New System.Net.WebClient()
             Dim data As Byte() = System.Text.Encoding.ASCII.GetBytes("q=InTheory")
-            response = client.UploadData(reportsUrl + "/ZDBDatabaseActionMI.ma?ZDBACTION=CREATEDBFROMSCRATCH&SUBREQUEST=XMLHTTP&OPTION=scratch&ZDBFILENAME=&DBNAME=" + Login.TextBox1.Text + "&ticket=" + ticket, "POST", data)
+            client.UploadData(reportsUrl + "/ZDBDatabaseActionMI.ma?ZDBACTION=CREATEDBFROMSCRATCH&SUBREQUEST=XMLHTTP&OPTION=scratch&ZDBFILENAME=&DBNAME=" + Login.TextBox1.Text + "&ticket=" + ticket, "POST", data)
             ' Set only after the create call returns, so the catch can tell a failed create from a
             ' failed table upload.
             dbcreated = True
@@ -168,7 +167,7 @@ Partial Public Class PRILALIO
                 nvcollect.Add("EVDEZA_IMPORT_DATA", sb.ToString)
                 Dim client1 As New WebClient()
                 Dim csvUrl As String = reportsUrl & "/api/" & Login.TextBox2.Text & "/" & Login.TextBox1.Text & "/" & frm(frmno).formname & "?EVDEZA_ACTION=import&EVDEZA_API_KEY=YOUR_API_KEY&EVDEZA_API_VERSION=1.0&ticket=" & ticket & "&EVDEZA_OUTPUT_FORMAT=XML"
-                Dim response1 = client1.UploadValues(csvUrl, nvcollect)
+                client1.UploadValues(csvUrl, nvcollect)
                 ' Stays at 80 after each table and only jumps to 99 when all uploads are done.
                 Login.ProgressBar1.Value = 80
             Next
@@ -203,7 +202,7 @@ Partial Public Class PRILALIO
             ' An empty ticket or "FALSE" means there is no session, so logout is skipped.
             If Not ticket = "" And Not ticket = "FALSE" Then
                 Dim logoutUrl As String = iamUrl + "/logout?ticket=" + ticket + "&FROM_AGENT=true"
-                Dim response2 As String = util.getResponseFromUrl(logoutUrl, "")
+                util.getResponseFromUrl(logoutUrl, "")
             End If
         Catch ex As Exception
             util.writeToErrorLog(ex.ToString, ex.Message)
@@ -317,7 +316,7 @@ Partial Public Class PRILALIO
             Dim authtoken As String = Login.authtoken 'Used to retain autherisation token across forms
             If authtoken <> "" Then
                 Dim authurl As String = iamUrl + "/apiauthtoken/delete?AUTHTOKEN=" + authtoken
-                Dim response As String = util.getResponseFromUrl(authurl, "")
+                util.getResponseFromUrl(authurl, "")
             End If
         Catch ex As Exception
             util.writeToErrorLog(ex.ToString, ex.Message)
