@@ -42,7 +42,7 @@ Public Class LOOKUP
             Dim parent As PRILALIO.Form = PRILALIO.frm(parents(formList.SelectedIndex))
             Dim child As PRILALIO.Form = PRILALIO.frm(form)
             PRILALIO.addRelation(parent, parent.flddt(fieldList.SelectedIndex), child, child.flddt(field))
-            PRILALIO.Fielddg.Rows(field).Cells(1).Value = child.flddt(field).datatype
+            PRILALIO.Fielddg.Rows(field).Cells(PRILALIO.Column3.Index).Value = child.flddt(field).datatype
             PRILALIO.showField()
         Catch ex As Exception
             util.writeToErrorLog("LOOKUP-OK", ex.Message)

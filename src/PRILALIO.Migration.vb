@@ -602,7 +602,7 @@ Partial Public Class PRILALIO
         ToolStripButton3.Enabled = frmcount > 0
         ' Selecting the first table shows its fields (Formdg_CurrentCellChanged).
         If frmcount > 0 Then
-            Formdg.CurrentCell = Formdg.Rows(0).Cells(1)
+            Formdg.CurrentCell = Formdg.Rows(0).Cells(Column9.Index)
         End If
     End Sub
 

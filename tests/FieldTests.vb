@@ -11,7 +11,7 @@ Public Class FieldTests
     ''' Enters the Data Type cell of a field, as a click does, and picks a type in the combo over it.
     ''' </summary>
     Private Sub ChooseType(ByVal row As Integer, ByVal type As String)
-        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(row).Cells(1)
+        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(row).Cells(Main.Column3.Index)
         Assert.True(Main.datatype.Visible)
         Main.datatype.SelectedItem = type
     End Sub
@@ -37,14 +37,14 @@ Public Class FieldTests
         Assert.Equal("Choice 1" & vbCrLf & "Choice 2" & vbCrLf & "Choice 3", Forms.Input.itemlist.Text)
         Forms.Input.Cancel.PerformClick()
         Assert.Equal("Single Line Text", Main.frm(0).flddt(2).datatype)
-        Assert.Equal("Single Line Text", Main.Fielddg.Rows(2).Cells(1).Value)
+        Assert.Equal("Single Line Text", Main.Fielddg.Rows(2).Cells(Main.Column3.Index).Value)
         Assert.True(Main.Enabled)
     End Sub
 
     <Fact>
     Public Sub LookupMadeThroughLookupReachesTheApplication()
         ImportFile(Workbook())
-        Main.Formdg.CurrentCell = Main.Formdg.Rows(1).Cells(1)
+        Main.Formdg.CurrentCell = Main.Formdg.Rows(1).Cells(Main.Column9.Index)
         ChooseType(0, "Lookup")
         Main.lookuprelation.PerformClick()
         Assert.False(Main.Enabled)
@@ -72,13 +72,13 @@ Public Class FieldTests
         Main.isvisible.SelectedItem = "Yes"
         Main.defa.Text = "0.00"
         Main.dplace.Text = "3"
-        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(0).Cells(2)
+        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(0).Cells(Main.Column4.Index)
         Main.Fielddg.BeginEdit(True)
         Main.Fielddg.EditingControl.Text = "What was sold"
         Main.Fielddg.EndEdit()
         Assert.Equal("No", Main.primary.Text)
         Assert.False(Main.dplace.Enabled)
-        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(1).Cells(0)
+        Main.Fielddg.CurrentCell = Main.Fielddg.Rows(1).Cells(Main.Column2.Index)
         Dim price = Main.frm(0).flddt(1)
         Assert.True(price.prim And price.req And price.priv)
         Assert.Equal("0.00", price.def)
@@ -105,7 +105,7 @@ Public Class FieldTests
         press.Invoke(Main.rename, {enter})
         Assert.False(Main.rename.Visible)
         Assert.Equal("Stock_2", Main.frm(0).formname)
-        Assert.Equal("Stock_2", Main.Formdg.Rows(0).Cells(1).Value)
+        Assert.Equal("Stock_2", Main.Formdg.Rows(0).Cells(Main.Column9.Index).Value)
         Assert.Equal(1, Main.ds.Tables("Stock_2").Rows.Count)
         Assert.False(Main.ds.Tables.Contains("stock"))
     End Sub

@@ -17,13 +17,13 @@ Public Class ImportTests
         Assert.Equal(900.0, Main.ds.Tables("Staff_List").Rows(1)(1))
         Assert.Equal(1, Main.ds.Tables("Rooms").Rows.Count)
         Assert.Equal(2, Main.Formdg.Rows.Count)
-        Assert.Equal("Full Name", Main.Fielddg.Rows(0).Cells(0).Value)
+        Assert.Equal("Full Name", Main.Fielddg.Rows(0).Cells(Main.Column2.Index).Value)
         Assert.True(Main.SaveToolStripMenuItem1.Enabled)
         Assert.True(Main.ToolStripButton2.Enabled)
         Assert.Equal("Excel", Main.toolType)
         ' Selecting the other table shows its fields.
-        Main.Formdg.CurrentCell = Main.Formdg.Rows(1).Cells(1)
-        Assert.Equal("Room", Main.Fielddg.Rows(0).Cells(0).Value)
+        Main.Formdg.CurrentCell = Main.Formdg.Rows(1).Cells(Main.Column9.Index)
+        Assert.Equal("Room", Main.Fielddg.Rows(0).Cells(Main.Column2.Index).Value)
     End Sub
 
     <Fact>
